@@ -487,7 +487,7 @@ Public Class Form1
         Dim strFileNameOnly As String
 
         Try
-            strFileNameOnly = ToListGrid.Item(0, lngIndex).Value.ToString
+            strFileNameOnly = ToListGrid.Item(0, CInt(lngIndex)).Value.ToString
 
         Catch ex As Exception
             strFileNameOnly = ""

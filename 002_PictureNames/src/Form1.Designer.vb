@@ -601,7 +601,7 @@ Partial Class Form1
         Me.ToListGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.ToListGrid.RowsDefaultCellStyle = DataGridViewCellStyle4
-        Me.ToListGrid.RowTemplate.Height = 16
+        Me.ToListGrid.RowTemplate.Height = 18
         Me.ToListGrid.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.ToListGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.ToolTip1.SetToolTip(Me.ToListGrid, resources.GetString("ToListGrid.ToolTip"))

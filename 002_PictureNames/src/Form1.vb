@@ -867,10 +867,10 @@ Public Class Form1
         ToListGrid.Sort(ToListGrid.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
         ToListGrid.Refresh()
 
-        ' Always removes the first selected index until none is left, since each removal shifts
-        ' the indices.
+        ' Always removes the last selected index until none is left, so no removal shifts the
+        ' selected indices still to come (Mono's ListBox does not shift them right).
         Do While FromList.SelectedItems.Count > 0
-            lngFIle = FromList.SelectedIndices(0)
+            lngFIle = FromList.SelectedIndices(FromList.SelectedIndices.Count - 1)
             strFileName2 = CStr(FromList.Items(lngFIle))
             FromList.Items.Remove(strFileName2)
             FromList.Refresh()
@@ -1032,7 +1032,7 @@ Public Class Form1
         ' Example: "C:\Pics\2000" gives the parent "C:\Pics". The loop stops when the parent is
         ' two characters or less, such as "C:", so folders directly under a drive root are never
         ' searched as siblings.
-        strNextPath = Mid(strSourcePath, 1, InStrRev(strSourcePath, "\") - 1)
+        strNextPath = Mid(strSourcePath, 1, InStrRev(strSourcePath, IO.Path.DirectorySeparatorChar) - 1)
         blnFound = False
         Do While strNextPath.Length > 2
             blnFound = False
@@ -1050,7 +1050,7 @@ Public Class Form1
             Next
 
             strSourcePath = strNextPath
-            strNextPath = Mid(strSourcePath, 1, InStrRev(strSourcePath, "\") - 1)
+            strNextPath = Mid(strSourcePath, 1, InStrRev(strSourcePath, IO.Path.DirectorySeparatorChar) - 1)
         Loop
         MsgBox("No more catalogs here !")
 

@@ -15,15 +15,49 @@ Friend Module TestFolders
         Return strFolder
     End Function
 
-    ''' <summary>Saves the two folders as the last ones used, then shows a new Form1.</summary>
+    ''' <summary>
+    ''' A folder with two photos (a.jpg taken 2000-02-16 12:00:30, b.jpg taken 2000-01-30 10:20:30),
+    ''' a video c.MOV last modified 2001-05-06 07:08:09, and Thumbs.db.
+    ''' </summary>
+    Function PhotoFolder() As String
+        Dim strFolder As String = NewFolder("c.MOV", "Thumbs.db")
+        File.SetLastWriteTime(Path.Combine(strFolder, "c.MOV"), New Date(2001, 5, 6, 7, 8, 9))
+        For Each strFile As String In {"a.jpg", "b.jpg"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", strFile), Path.Combine(strFolder, strFile))
+        Next
+        Return strFolder
+    End Function
+
+    ''' <summary>Saves the two folders as the last ones used and the month level, then shows a new Form1.</summary>
     Function StartForm1(ByVal strSource As String, ByVal strTarget As String) As PictureNames.Form1
         Dim objSettings As PictureNames.My.MySettings = PictureNames.My.MySettings.Default
         objSettings.strSourceCats = New Specialized.StringCollection From {strSource}
         objSettings.strTargetCats = New Specialized.StringCollection From {strTarget}
+        objSettings.strCatalogLevel = "MonthLevel"
         objSettings.Save()
         Dim frm As New PictureNames.Form1
         frm.Show()
         Return frm
+    End Function
+
+    ''' <summary>
+    ''' Runs act, answers each message box that it shows with the button strAnswer (or closes the
+    ''' box) and returns the messages shown.
+    ''' </summary>
+    Function Messages(ByVal act As Action, Optional ByVal strAnswer As String = Nothing) As List(Of String)
+        Dim lstTexts As New List(Of String)
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frmBox As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                     lstTexts.Add(CStr(frmBox.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmBox)))
+                                     Dim btnAnswer As Button = frmBox.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = strAnswer)
+                                     If btnAnswer Is Nothing Then frmBox.Close() Else btnAnswer.PerformClick()
+                                 Next
+                             End Sub
+        tmr.Start()
+        act()
+        tmr.Stop()
+        Return lstTexts
     End Function
 End Module
 

@@ -1,0 +1,112 @@
+Public Class RenameTests
+    Inherits FormTests
+
+    Private Shared Function Names(ByVal frm As PictureNames.Form1, ByVal intColumn As Integer) As String()
+        Return frm.ToListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(intColumn).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ListingSkipsThumbsDbAndChosenFolderComesFirst()
+        Dim strPhotos As String = PhotoFolder()
+        Dim strOther As String = NewFolder("x.jpg")
+        Dim frm As PictureNames.Form1 = StartForm1(strPhotos, NewFolder())
+        Assert.Equal({"a.jpg", "b.jpg", "c.MOV"}, frm.FromList.Items.Cast(Of String)())
+
+        PictureNames.SyncSourceSelection(strOther, PictureNames.gstrSourceCats, frm.SourceCatalog, frm.cmbSource)
+        Assert.Equal({strOther, strPhotos}, frm.cmbSource.Items.Cast(Of String)().Take(2))
+        Assert.Equal({"x.jpg"}, frm.FromList.Items.Cast(Of String)())
+
+        frm.cmbSource.SelectedIndex = 1
+        Assert.Equal(strPhotos, frm.cmbSource.Items(0))
+        Assert.Equal(strPhotos, frm.txtFrom.Text)
+        Assert.Equal(3, frm.FromList.Items.Count)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FilesMoveToTheGridAndBack()
+        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), NewFolder())
+        frm.FromList.SelectedItem = "b.jpg"
+        frm.cmdRight.PerformClick()
+        Assert.Equal({"b.jpg"}, Names(frm, 0))
+        Assert.Equal({"a.jpg", "c.MOV"}, frm.FromList.Items.Cast(Of String)())
+
+        frm.cmdAlla.PerformClick()
+        Assert.Empty(frm.FromList.Items)
+        Assert.Equal({"a.jpg", "b.jpg", "c.MOV"}, Names(frm, 0))
+
+        frm.ToListGrid.ClearSelection()
+        frm.ToListGrid.Rows(1).Selected = True
+        frm.cmdLeft.PerformClick()
+        Assert.Equal({"a.jpg", "c.MOV"}, Names(frm, 0))
+        Assert.Equal({"b.jpg"}, frm.FromList.Items.Cast(Of String)())
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NamesComeFromPhotoDateOrVideoDateAndMarkExistingTargets()
+        Dim strTarget As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(strTarget, "2000", "200001"))
+        File.WriteAllText(Path.Combine(strTarget, "2000", "200001", "20000130.b.jpg"), "old")
+        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), strTarget)
+        frm.cmdAlla.PerformClick()
+        Assert.Equal({"2000\200002\20000216.a.jpg", "2000\200001\20000130.b.jpg <-- is already there", "2001\200105\20010506.c.MOV"}, Names(frm, 1))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EachFolderLevelGivesItsFolders()
+        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), NewFolder())
+        frm.FromList.SelectedItem = "a.jpg"
+        frm.cmdRight.PerformClick()
+        frm.RadioButton1.Checked = True
+        Assert.Equal("2000\200002\20000216\20000216.a.jpg", Names(frm, 1)(0))
+        frm.RadioButton2.Checked = True
+        Assert.Equal("2000\200002\20000216.a.jpg", Names(frm, 1)(0))
+        frm.RadioButton3.Checked = True
+        Assert.Equal("2000\20000216.a.jpg", Names(frm, 1)(0))
+        frm.RadioButton4.Checked = True
+        Assert.Equal("\20000216.a.jpg", Names(frm, 1)(0))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CopyMakesTheFoldersAndSkipsExistingTargetsSilently()
+        Dim strTarget As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(strTarget, "2000", "200001"))
+        File.WriteAllText(Path.Combine(strTarget, "2000", "200001", "20000130.b.jpg"), "old")
+        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), strTarget)
+        frm.cmdAlla.PerformClick()
+        Assert.Empty(Messages(Sub() frm.cmdCopy.PerformClick()))
+        Assert.True(File.Exists(Path.Combine(strTarget, "2000", "200002", "20000216.a.jpg")))
+        Assert.Equal("old", File.ReadAllText(Path.Combine(strTarget, "2000", "200001", "20000130.b.jpg")))
+        Assert.Equal("c.MOV", File.ReadAllText(Path.Combine(strTarget, "2001", "200105", "20010506.c.MOV")))
+        Assert.Equal(0, frm.ToListGrid.Rows.Count)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NextGoesToTheFirstSubfolderThenTheNextSibling()
+        Dim strRoot As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(strRoot, "f1", "sub"))
+        Directory.CreateDirectory(Path.Combine(strRoot, "f2"))
+        Dim strFolders As String() = My.Computer.FileSystem.GetDirectories(strRoot).ToArray()
+        Directory.CreateDirectory(Path.Combine(strFolders(0), "sub"))
+        Dim frm As PictureNames.Form1 = StartForm1(strFolders(0), NewFolder())
+        frm.cmdNext.PerformClick()
+        Assert.Equal(Path.Combine(strFolders(0), "sub"), frm.SourceCatalog.Text)
+        frm.cmdNext.PerformClick()
+        Assert.Equal(strFolders(1), frm.SourceCatalog.Text)
+        Assert.Equal(strFolders(1), frm.cmbSource.Items(0))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CreateFolderMakesEveryMissingParent()
+        Dim strNew As String = NewFolder() & "\x\y"
+        Assert.False(PictureNames.blnPathExists(strNew))
+        Assert.True(PictureNames.blnCreateFolder(strNew))
+        Assert.True(PictureNames.blnPathExists(strNew & "\"))
+        Assert.False(PictureNames.blnCreateFolder(strNew))
+    End Sub
+End Class

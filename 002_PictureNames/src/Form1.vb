@@ -808,7 +808,7 @@ Public Class Form1
             gstrFromCat = txtFrom.Text
             glstCtrl = FromList
             glngIxListBox = FromList.SelectedIndex
-            frmPict.imgShow.ImageLocation = gstrFromCat & "\" & FromList.SelectedItems(0).ToString
+            frmPict.imgShow.ImageLocation = gstrFromCat & IO.Path.DirectorySeparatorChar & FromList.SelectedItems(0).ToString
             If Not frmPict.Visible Then
                 frmPict.Visible = True
             End If
@@ -1434,8 +1434,33 @@ Public Class Form1
     Private Sub cmdMoveRowUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMoveRowUp.Click
         If ToListGrid.SelectedRows.Count <> 1 Then Exit Sub
 
-        If ToListGrid.CurrentRow.Index = 1 Then Exit Sub
+        If ToListGrid.CurrentRow.Index = 0 Then Exit Sub
 
+        SwapRows(ToListGrid.CurrentRow.Index, ToListGrid.CurrentRow.Index - 1)
+    End Sub
+
+    Private Sub cmdMoveRowDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMoveRowDown.Click
+        If ToListGrid.SelectedRows.Count <> 1 Then Exit Sub
+
+        If ToListGrid.CurrentRow.Index = ToListGrid.Rows.Count - 1 Then Exit Sub
+
+        SwapRows(ToListGrid.CurrentRow.Index, ToListGrid.CurrentRow.Index + 1)
+    End Sub
+
+    ''' <summary>
+    ''' Moves a grid row by swapping its cell values with those of the row at intTo, since adding
+    ''' rows would re-sort the grid in ToListGrid_RowsAdded. The moved row stays selected.
+    ''' </summary>
+    Private Sub SwapRows(ByVal intFrom As Integer, ByVal intTo As Integer)
+        Dim objValue As Object
+        Dim intCol As Integer
+
+        For intCol = 0 To ToListGrid.Columns.Count - 1
+            objValue = ToListGrid.Rows(intFrom).Cells(intCol).Value
+            ToListGrid.Rows(intFrom).Cells(intCol).Value = ToListGrid.Rows(intTo).Cells(intCol).Value
+            ToListGrid.Rows(intTo).Cells(intCol).Value = objValue
+        Next
+        ToListGrid.CurrentCell = ToListGrid.Rows(intTo).Cells(0)
     End Sub
 
     Private Sub cmdAllowMove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAllowMove.Click
@@ -1523,7 +1548,7 @@ Public Class Form1
                 glngIxListBox = ToListGrid.SelectedRows(0).Index
                 ' The picture comes from the source folder by its original name, since nothing has
                 ' been copied yet.
-                frmPict.imgShow.ImageLocation = gstrFromCat & "\" & ToListGrid.SelectedRows(0).Cells(0).Value.ToString
+                frmPict.imgShow.ImageLocation = gstrFromCat & IO.Path.DirectorySeparatorChar & ToListGrid.SelectedRows(0).Cells(0).Value.ToString
                 If Not frmPict.Visible Then
                     frmPict.Visible = True
                 End If

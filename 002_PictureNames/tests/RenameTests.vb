@@ -1,10 +1,6 @@
 Public Class RenameTests
     Inherits FormTests
 
-    Private Shared Function Names(ByVal frm As PictureNames.Form1, ByVal intColumn As Integer) As String()
-        Return frm.ToListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(intColumn).Value)).ToArray()
-    End Function
-
     <Fact>
     Public Sub ListingSkipsThumbsDbAndChosenFolderComesFirst()
         Dim strPhotos As String = PhotoFolder()
@@ -28,29 +24,37 @@ Public Class RenameTests
         Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), NewFolder())
         frm.FromList.SelectedItem = "b.jpg"
         frm.cmdRight.PerformClick()
-        Assert.Equal({"b.jpg"}, Names(frm, 0))
+        Assert.Equal({"b.jpg"}, GridColumn(frm, 0))
         Assert.Equal({"a.jpg", "c.MOV"}, frm.FromList.Items.Cast(Of String)())
 
         frm.cmdAlla.PerformClick()
         Assert.Empty(frm.FromList.Items)
-        Assert.Equal({"a.jpg", "b.jpg", "c.MOV"}, Names(frm, 0))
+        Assert.Equal({"a.jpg", "b.jpg", "c.MOV"}, GridColumn(frm, 0))
 
         frm.ToListGrid.ClearSelection()
         frm.ToListGrid.Rows(1).Selected = True
         frm.cmdLeft.PerformClick()
-        Assert.Equal({"a.jpg", "c.MOV"}, Names(frm, 0))
+        Assert.Equal({"a.jpg", "c.MOV"}, GridColumn(frm, 0))
         Assert.Equal({"b.jpg"}, frm.FromList.Items.Cast(Of String)())
         frm.Close()
     End Sub
 
     <Fact>
     Public Sub NamesComeFromPhotoDateOrVideoDateAndMarkExistingTargets()
-        Dim strTarget As String = NewFolder()
-        Directory.CreateDirectory(Path.Combine(strTarget, "2000", "200001"))
-        File.WriteAllText(Path.Combine(strTarget, "2000", "200001", "20000130.b.jpg"), "old")
-        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), strTarget)
+        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), TargetWithCopyOfB())
         frm.cmdAlla.PerformClick()
-        Assert.Equal({"2000\200002\20000216.a.jpg", "2000\200001\20000130.b.jpg <-- is already there", "2001\200105\20010506.c.MOV"}, Names(frm, 1))
+        Assert.Equal({"2000\200002\20000216.a.jpg", "2000\200001\20000130.b.jpg <-- is already there", "2001\200105\20010506.c.MOV"}, GridColumn(frm, 1))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NameThatHoldsItsDateWarnsOnlyOnce()
+        Dim strPhotos As String = PhotoFolder()
+        File.Copy(Path.Combine(strPhotos, "a.jpg"), Path.Combine(strPhotos, "20000216.x.jpg"))
+        File.Copy(Path.Combine(strPhotos, "a.jpg"), Path.Combine(strPhotos, "20000216.y.jpg"))
+        PictureNames.gblnFileNameWithDate = False
+        Dim frm As PictureNames.Form1 = StartForm1(strPhotos, NewFolder())
+        Assert.Equal({"The filename seems to include date already - will warn only once"}, Messages(Sub() frm.cmdAlla.PerformClick()))
         frm.Close()
     End Sub
 
@@ -60,21 +64,19 @@ Public Class RenameTests
         frm.FromList.SelectedItem = "a.jpg"
         frm.cmdRight.PerformClick()
         frm.RadioButton1.Checked = True
-        Assert.Equal("2000\200002\20000216\20000216.a.jpg", Names(frm, 1)(0))
+        Assert.Equal("2000\200002\20000216\20000216.a.jpg", GridColumn(frm, 1)(0))
         frm.RadioButton2.Checked = True
-        Assert.Equal("2000\200002\20000216.a.jpg", Names(frm, 1)(0))
+        Assert.Equal("2000\200002\20000216.a.jpg", GridColumn(frm, 1)(0))
         frm.RadioButton3.Checked = True
-        Assert.Equal("2000\20000216.a.jpg", Names(frm, 1)(0))
+        Assert.Equal("2000\20000216.a.jpg", GridColumn(frm, 1)(0))
         frm.RadioButton4.Checked = True
-        Assert.Equal("\20000216.a.jpg", Names(frm, 1)(0))
+        Assert.Equal("\20000216.a.jpg", GridColumn(frm, 1)(0))
         frm.Close()
     End Sub
 
     <Fact>
     Public Sub CopyMakesTheFoldersAndSkipsExistingTargetsSilently()
-        Dim strTarget As String = NewFolder()
-        Directory.CreateDirectory(Path.Combine(strTarget, "2000", "200001"))
-        File.WriteAllText(Path.Combine(strTarget, "2000", "200001", "20000130.b.jpg"), "old")
+        Dim strTarget As String = TargetWithCopyOfB()
         Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), strTarget)
         frm.cmdAlla.PerformClick()
         Assert.Empty(Messages(Sub() frm.cmdCopy.PerformClick()))

@@ -28,12 +28,24 @@ Friend Module TestFolders
         Return strFolder
     End Function
 
-    ''' <summary>Saves the two folders as the last ones used and the month level, then shows a new Form1.</summary>
+    ''' <summary>A target folder that already holds b.jpg's copy 2000\200001\20000130.b.jpg, reading "old".</summary>
+    Function TargetWithCopyOfB() As String
+        Dim strTarget As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(strTarget, "2000", "200001"))
+        File.WriteAllText(Path.Combine(strTarget, "2000", "200001", "20000130.b.jpg"), "old")
+        Return strTarget
+    End Function
+
+    Function GridColumn(ByVal frm As PictureNames.Form1, ByVal intColumn As Integer) As String()
+        Return frm.ToListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(intColumn).Value)).ToArray()
+    End Function
+
+    ''' <summary>Saves the default options and the two folders as the last ones used, then shows a new Form1.</summary>
     Function StartForm1(ByVal strSource As String, ByVal strTarget As String) As PictureNames.Form1
         Dim objSettings As PictureNames.My.MySettings = PictureNames.My.MySettings.Default
+        objSettings.Reset()
         objSettings.strSourceCats = New Specialized.StringCollection From {strSource}
         objSettings.strTargetCats = New Specialized.StringCollection From {strTarget}
-        objSettings.strCatalogLevel = "MonthLevel"
         objSettings.Save()
         Dim frm As New PictureNames.Form1
         frm.Show()

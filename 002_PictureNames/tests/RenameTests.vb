@@ -88,14 +88,18 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub NextGoesToTheFirstSubfolderThenTheNextSibling()
+    Public Sub NextAsksWhenRowsAreLeftThenGoesToTheFirstSubfolderThenTheNextSibling()
         Dim strRoot As String = NewFolder()
-        Directory.CreateDirectory(Path.Combine(strRoot, "f1", "sub"))
+        Directory.CreateDirectory(Path.Combine(strRoot, "f1"))
         Directory.CreateDirectory(Path.Combine(strRoot, "f2"))
         Dim strFolders As String() = My.Computer.FileSystem.GetDirectories(strRoot).ToArray()
         Directory.CreateDirectory(Path.Combine(strFolders(0), "sub"))
+        File.WriteAllText(Path.Combine(strFolders(0), "a.txt"), "")
         Dim frm As PictureNames.Form1 = StartForm1(strFolders(0), NewFolder())
-        frm.cmdNext.PerformClick()
+        frm.cmdAlla.PerformClick()
+        Assert.Single(Messages(Sub() frm.cmdNext.PerformClick(), "No"))
+        Assert.Equal(strFolders(0), frm.SourceCatalog.Text)
+        Assert.Single(Messages(Sub() frm.cmdNext.PerformClick(), "Yes"))
         Assert.Equal(Path.Combine(strFolders(0), "sub"), frm.SourceCatalog.Text)
         frm.cmdNext.PerformClick()
         Assert.Equal(strFolders(1), frm.SourceCatalog.Text)

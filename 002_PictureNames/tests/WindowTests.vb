@@ -94,4 +94,41 @@ Public Class WindowTests
         Assert.Equal({"b.jpg", "c.MOV", "a.jpg"}, GridColumn(frm, 0))
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub SettingsHideAndShowAgain()
+        Dim frm As PictureNames.Form1 = StartForm1(NewFolder(), NewFolder())
+        frm.cmdShowSettings.PerformClick()
+        Assert.False(frm.Panel1.Visible Or frm.Panel2.Visible)
+        Assert.Equal(frm.cmdShowSettings.Bottom + 3, frm.pnlWork.Top)
+        Assert.Equal("Show settings!", frm.cmdShowSettings.Text)
+        frm.cmdShowSettings.PerformClick()
+        Assert.True(frm.Panel1.Visible And frm.Panel2.Visible)
+        Assert.Equal("Hide settings!", frm.cmdShowSettings.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleAndVersionAndCloses()
+        Dim frm As PictureNames.Form1 = StartForm1(NewFolder(), NewFolder())
+        frm.cmdAbout.PerformClick()
+        Dim frmAbout As PictureNames.AboutBox2 = PictureNames.My.MyProject.Forms.AboutBox2
+        Assert.True(frmAbout.Visible)
+        Assert.Equal(PictureNames.My.MyProject.Application.Info.Title, frmAbout.lblTitle.Text)
+        Assert.Equal("Version " & PictureNames.My.MyProject.Application.Info.Version.ToString, frmAbout.lblVersion.Text)
+        frmAbout.cmdOK.PerformClick()
+        Assert.False(frmAbout.Visible)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FullVersionWindowOpensAndCloses()
+        Dim frm As PictureNames.Form1 = StartForm1(NewFolder(), NewFolder())
+        frm.cmdShowFull.PerformClick()
+        Dim frmFull As PictureNames.frmFullVersion = PictureNames.My.MyProject.Forms.frmFullVersion
+        Assert.True(frmFull.Visible)
+        frmFull.cmdClose.PerformClick()
+        Assert.False(frmFull.Visible)
+        frm.Close()
+    End Sub
 End Class

@@ -808,7 +808,12 @@ Public Class Form1
             gstrFromCat = txtFrom.Text
             glstCtrl = FromList
             glngIxListBox = FromList.SelectedIndex
-            frmPict.imgShow.ImageLocation = gstrFromCat & IO.Path.DirectorySeparatorChar & FromList.SelectedItems(0).ToString
+            ' Mono's PictureBox throws while an earlier picture is still loading, as All >> selects
+            ' one file after another; the picture then comes with the next selection.
+            Try
+                frmPict.imgShow.ImageLocation = gstrFromCat & IO.Path.DirectorySeparatorChar & FromList.SelectedItems(0).ToString
+            Catch
+            End Try
             If Not frmPict.Visible Then
                 frmPict.Visible = True
             End If

@@ -470,10 +470,13 @@ Public Class Form1
             End Try
 
         End If
-        ' A failed or tagless read leaves strEXIFdate as Nothing, and the default Date is
-        ' returned.
+        ' A failed or tagless read leaves strEXIFdate as Nothing, and a blank or non-numeric date
+        ' fails to convert; either way the default Date is returned.
         If Not strEXIFdate Is Nothing Then
-            datEXIFdate = datEXIFstrToDat(strEXIFdate)
+            Try
+                datEXIFdate = datEXIFstrToDat(strEXIFdate)
+            Catch
+            End Try
         End If
 
         Return datEXIFdate
@@ -1245,7 +1248,7 @@ Public Class Form1
         Catch ex As Exception
             intTargetCount = 0
         End Try
-        If intTargetCount = 1 And My.Settings.strTargetCats(0) = "EMPTY" Then
+        If intTargetCount = 1 AndAlso My.Settings.strTargetCats(0) = "EMPTY" Then
             'Convert to Microsoft.FX.1.1 configuration
             My.Settings.strTargetCats(0) = My.Computer.FileSystem.SpecialDirectories.MyDocuments
 

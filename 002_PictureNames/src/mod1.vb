@@ -93,11 +93,12 @@ Module mod1
 		Dim Counter As Integer
 		
 		' The search starts after the first backslash, so the drive root ("C:\") is never passed
-		' to MkDir. Each missing parent through a backslash is created in turn.
+		' to MkDir. Each missing parent through a backslash is created in turn; a trailing
+		' backslash is left to the last MkDir.
 		Counter = InStr(1, pstrPath, "\")
 		Do While Counter > 0
 			Counter = InStr(Counter + 1, pstrPath, "\")
-			If Counter > 0 Then
+			If Counter > 0 And Counter < Len(pstrPath) Then
 				If Not blnPathExists(Mid(pstrPath, 1, Counter)) Then
 					MkDir(Mid(pstrPath, 1, Counter))
 				End If

@@ -41,9 +41,14 @@ Public Class RenameTests
 
     <Fact>
     Public Sub NamesComeFromPhotoDateOrVideoDateAndMarkExistingTargets()
-        Dim frm As PictureNames.Form1 = StartForm1(PhotoFolder(), TargetWithCopyOfB())
+        Dim strPhotos As String = PhotoFolder()
+        Dim encBytes As Text.Encoding = Text.Encoding.GetEncoding(28591)
+        ' d.jpg is a.jpg with a blank taken date, and is named by its last-modified date.
+        File.WriteAllBytes(Path.Combine(strPhotos, "d.jpg"), encBytes.GetBytes(encBytes.GetString(File.ReadAllBytes(Path.Combine(strPhotos, "a.jpg"))).Replace("2000:02:16 12:00:30", Space(19))))
+        File.SetLastWriteTime(Path.Combine(strPhotos, "d.jpg"), New Date(2002, 3, 4))
+        Dim frm As PictureNames.Form1 = StartForm1(strPhotos, TargetWithCopyOfB())
         frm.cmdAlla.PerformClick()
-        Assert.Equal({"2000\200002\20000216.a.jpg", "2000\200001\20000130.b.jpg <-- is already there", "2001\200105\20010506.c.MOV"}, GridColumn(frm, 1))
+        Assert.Equal({"2000\200002\20000216.a.jpg", "2000\200001\20000130.b.jpg <-- is already there", "2001\200105\20010506.c.MOV", "2002\200203\20020304.d.jpg"}, GridColumn(frm, 1))
         frm.Close()
     End Sub
 
@@ -114,5 +119,7 @@ Public Class RenameTests
         Assert.True(PictureNames.blnCreateFolder(strNew))
         Assert.True(PictureNames.blnPathExists(strNew & "\"))
         Assert.False(PictureNames.blnCreateFolder(strNew))
+        Assert.True(PictureNames.blnCreateFolder(strNew & "\z\"))
+        Assert.True(PictureNames.blnPathExists(strNew & "\z\"))
     End Sub
 End Class

@@ -21,6 +21,13 @@ Public Class StartTests
             Assert.Equal(My.Computer.FileSystem.SpecialDirectories.MyDocuments, frm.TargetCatalog.Text)
             frm.Close()
         Next
+
+        PictureNames.My.MySettings.Default.strTargetCats = New Specialized.StringCollection
+        PictureNames.My.MySettings.Default.Save()
+        Dim frmEmpty As New PictureNames.Form1
+        frmEmpty.Show()
+        Assert.Equal(My.Computer.FileSystem.SpecialDirectories.MyDocuments, frmEmpty.TargetCatalog.Text)
+        frmEmpty.Close()
     End Sub
 
     <Fact>

@@ -625,13 +625,13 @@ Public Class Form1
                 ' Thumbs.db.
                 If strExtension <> "s.db" Then
                     ' Cuts off the folder and its backslash. With txtFrom "C:\Pics" (7 characters)
-                    ' the text starts at 9, so "C:\Pics\a.jpg" becomes "a.jpg". This assumes
-                    ' txtFrom holds the folder without a trailing backslash.
-                    strShortFileName = Mid(strFullFiles, txtFrom.TextLength + 2)
+                    ' the text starts at 9, so "C:\Pics\a.jpg" becomes "a.jpg". A trailing
+                    ' backslash, as in the drive root "D:\", is not counted.
+                    strShortFileName = Mid(strFullFiles, Len(txtFrom.Text.TrimEnd(IO.Path.DirectorySeparatorChar)) + 2)
                     FromList.Items.Add(strShortFileName)
                     txtProgress.Text = lngFilesIx & " ( " & lngFilesCount & " )"
                     txtProgress.Refresh()
-                    If lngFilesCount Mod 10 = 0 Then
+                    If lngFilesIx Mod 10 = 0 Then
                         Me.Refresh()
                     End If
                     Application.DoEvents()
@@ -937,6 +937,9 @@ Public Class Form1
         chkShowPicture.Enabled = False
         cmdNext.Enabled = False
         cmdAlla.Enabled = False
+        cmdCreateLists.Enabled = False
+        cmbSource.Enabled = False
+        ToListGrid.Enabled = False
         txtFrom.Enabled = False
         txtTo.Enabled = False
 
@@ -994,6 +997,8 @@ Public Class Form1
         cmdNext.Enabled = True
         cmdAlla.Enabled = True
         cmdCreateLists.Enabled = True
+        cmbSource.Enabled = True
+        ToListGrid.Enabled = True
         txtFrom.Enabled = True
         txtTo.Enabled = True
 

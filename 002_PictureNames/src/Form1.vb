@@ -939,6 +939,7 @@ Public Class Form1
         cmdAlla.Enabled = False
         cmdCreateLists.Enabled = False
         cmbSource.Enabled = False
+        cmbTarget.Enabled = False
         ToListGrid.Enabled = False
         txtFrom.Enabled = False
         txtTo.Enabled = False
@@ -998,6 +999,7 @@ Public Class Form1
         cmdAlla.Enabled = True
         cmdCreateLists.Enabled = True
         cmbSource.Enabled = True
+        cmbTarget.Enabled = True
         ToListGrid.Enabled = True
         txtFrom.Enabled = True
         txtTo.Enabled = True

@@ -27,7 +27,7 @@ Public Class Form1
     ''' datGetEXIFdate.
     ''' </summary>
     Private Sub BuildToList()
-        Dim strOrigName, strFileToBe, strFullname As String
+        Dim strOrigName, strFileToBe As String
         Dim strClockTime As String
         Dim strPath As String = ""
         Dim lngToCount, lngIx, lngCount As Long
@@ -133,8 +133,6 @@ Public Class Form1
                     End If
                     gblnFileNameWithDate = True
                 End If
-
-                strFullname = strDate & (strClockTime & mstrChar & strOrigName)
 
                 ' In file-name mode the text goes between the stamp and the original name, e.g.
                 ' "20000216.Trip.a.jpg".
@@ -329,7 +327,6 @@ Public Class Form1
     ''' </summary>
     Function strDateToUse(ByVal strFolder As String, ByVal strFile As String, Optional ByVal lngIndex As Long = -1) As String
         Dim strDate As Date = Nothing
-        Dim strEx As String = strDate.ToString
 
         Dim objSh As Object 'shell object
         Dim objF As Object 'folder object
@@ -589,7 +586,7 @@ Public Class Form1
     ''' such as a missing folder, ends the listing silently.
     ''' </summary>
     Private Sub cmdCreateLists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateLists.Click
-        Dim strFileName, strShortFileName As String
+        Dim strShortFileName As String
         Dim strExtension As String
         Dim colFromFiles As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
         Dim lngFilesCount, lngFilesIx As Long
@@ -830,7 +827,7 @@ Public Class Form1
     ''' is not repainted for each item.
     ''' </summary>
     Private Sub cmdAlla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAlla.Click
-        Dim lngFromListCount, lngFromListIx As Integer
+        Dim lngFromListIx As Integer
         Dim lngFromFilesCount, lngFromFilesIx As Long
 
         If FromList.Items.Count > 0 Then
@@ -919,13 +916,11 @@ Public Class Form1
     Private Sub cmdCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
         Dim lngIx As Integer
         Dim lngFrom, lngTo As Long
-        Dim strFileToCopy As String
         Dim strOrigFileName As String
         Dim lngFilePathLenIx As Integer
         Dim strFilePath As String = ""
         Dim strOrigFullName As String
         Dim strFinalFullName As String = ""
-        Dim strPath As String = ""
 
         Cursor.Current = Cursors.WaitCursor 'Hourglass
 
@@ -1249,7 +1244,6 @@ Public Class Form1
         ' Setting SourceCatalog lists the folder's files through SourceCatalog_TextChanged.
         SourceCatalog.Text = cmbSource.SelectedItem.ToString
 
-        Dim intTargetIx As Integer
         Try
             intTargetCount = My.Settings.strTargetCats.Count
         Catch ex As Exception
@@ -1542,8 +1536,6 @@ Public Class Form1
     End Sub
 
     Private Sub ToListGrid_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToListGrid.SelectionChanged
-        Dim i As Integer
-
         If chkShowDetails.Checked Then
             Try
                 ' With no row selected, SelectedRows(0) throws and the error is caught.

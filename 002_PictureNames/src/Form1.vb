@@ -326,7 +326,7 @@ Public Class Form1
     ''' date serve as fallbacks. The user's date and time shifts are applied last.
     ''' </summary>
     Function strDateToUse(ByVal strFolder As String, ByVal strFile As String, Optional ByVal lngIndex As Long = -1) As String
-        Dim strDate As Date = Nothing
+        Dim datDate As Date = Nothing
 
         Dim objSh As Object 'shell object
         Dim objF As Object 'folder object
@@ -343,34 +343,34 @@ Public Class Form1
 
         If strExt = ".MOV" Or strExt = ".BMP" Or strExt = ".WMV" Or strExt = ".MP4" Or strExt = ".AVI" Then
             Try
-                strDate = datLastModified(strFolder, strFile)
+                datDate = datLastModified(strFolder, strFile)
             Catch ex As Exception
                 ' Nothing
             End Try
         Else
-            strDate = datGetEXIFdate(strFolder, strFile, lngIndex)
+            datDate = datGetEXIFdate(strFolder, strFile, lngIndex)
         End If
 
-        If Not IsDate(strDate) Then strDate = Nothing
+        If Not IsDate(datDate) Then datDate = Nothing
 
         ' A Date compared with Nothing tests for the default 0001-01-01 00:00:00, which every
         ' source here returns when it finds no date.
-        If strDate = Nothing Then
+        If datDate = Nothing Then
             Try
-                strDate = datLastModified(strFolder, strFile)
+                datDate = datLastModified(strFolder, strFile)
             Catch ex As Exception
                 ' Nothing
             End Try
         End If
 
-        If strDate = Nothing Then
+        If datDate = Nothing Then
             Try
-                strDate = datCreated(strFolder, strFile)
+                datDate = datCreated(strFolder, strFile)
             Catch
             End Try
         End If
 
-        If strDate <> Nothing Then
+        If datDate <> Nothing Then
             ' Years, months and days are added in this order, and the order matters at month ends.
             ' 2000-01-30 plus one month and one day gives 2000-03-01; adding the day first would
             ' give 2000-02-29.
@@ -379,20 +379,20 @@ Public Class Form1
                     ' Empty or non-numeric text makes the conversion throw, and the Catch leaves
                     ' the date unchanged.
                     Try
-                        strDate = DateAdd(DateInterval.Year, CDbl(txtDateAdjustYears.Text), strDate)
+                        datDate = DateAdd(DateInterval.Year, CDbl(txtDateAdjustYears.Text), datDate)
                     Catch
                     End Try
                 End If
                 If txtDateAdjustMonths.ToString.Length <> 0 Then
                     Try
-                        strDate = DateAdd(DateInterval.Month, CDbl(txtDateAdjustMonths.Text), strDate)
+                        datDate = DateAdd(DateInterval.Month, CDbl(txtDateAdjustMonths.Text), datDate)
                     Catch
                     End Try
                 End If
 
                 If txtDateAdjustDays.ToString.Length <> 0 Then
                     Try
-                        strDate = DateAdd(DateInterval.Day, CDbl(txtDateAdjustDays.Text), strDate)
+                        datDate = DateAdd(DateInterval.Day, CDbl(txtDateAdjustDays.Text), datDate)
                     Catch
                     End Try
                 End If
@@ -403,21 +403,21 @@ Public Class Form1
             If chkClock.Checked And chkTimeAdjust.Checked Then
                 If txtTimeAdjustHour.ToString.Length <> 0 Then
                     Try
-                        strDate = DateAdd(DateInterval.Hour, CDbl(txtTimeAdjustHour.Text), strDate)
+                        datDate = DateAdd(DateInterval.Hour, CDbl(txtTimeAdjustHour.Text), datDate)
                     Catch
                     End Try
                 End If
 
                 If txtTimeAdjustMin.ToString.Length <> 0 Then
                     Try
-                        strDate = DateAdd(DateInterval.Minute, CDbl(txtTimeAdjustMin.Text), strDate)
+                        datDate = DateAdd(DateInterval.Minute, CDbl(txtTimeAdjustMin.Text), datDate)
                     Catch
                     End Try
                 End If
 
                 If txtTimeAdjustSec.ToString.Length <> 0 Then
                     Try
-                        strDate = DateAdd(DateInterval.Second, CInt(txtTimeAdjustSec.Text), strDate)
+                        datDate = DateAdd(DateInterval.Second, CInt(txtTimeAdjustSec.Text), datDate)
                     Catch
                     End Try
                 End If
@@ -428,7 +428,7 @@ Public Class Form1
 
         ' If every source failed, this gives "0001-01-01 00:00:00" and the new name starts with
         ' 00010101.
-        strDateToUse = Format(strDate, "yyyy-MM-dd HH:mm:ss")
+        strDateToUse = Format(datDate, "yyyy-MM-dd HH:mm:ss")
         objFi = Nothing
         objF = Nothing
         objSh = Nothing

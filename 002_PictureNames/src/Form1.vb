@@ -187,7 +187,7 @@ Public Class Form1
             frmDetails.lstDetails.Items.Add(strFolder & "\" & strFile & ", OS: " & System.Environment.OSVersion.ToString)
 
             ' Each column has its own Try, so one failing column does not end the list.
-            For i = 0 To 5 * 11
+            For i = 0 To 55
                 Try
                     With frmDetails.lstDetails.Items
                         .Add(CStr(i) & vbTab & objF.GetDetailsOf(strFile, i).ToString & vbTab & objF.GetDetailsOf(objFi, i).ToString)
@@ -610,7 +610,6 @@ Public Class Form1
             Me.Refresh()
             Application.DoEvents()
 
-            lngFilesCount = My.Computer.FileSystem.CurrentDirectory.Length
             colFromFiles = My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.CurrentDirectory, FileIO.SearchOption.SearchTopLevelOnly)
             lngFilesCount = colFromFiles.Count
             For Each strFullFiles In colFromFiles
@@ -1054,7 +1053,7 @@ Public Class Form1
                 End If
                 ' This is an exact, case-sensitive match, so SourceCatalog must hold the path in
                 ' the form GetDirectories returns.
-                If CStr(strPath) = strSourcePath Then
+                If strPath = strSourcePath Then
                     blnFound = True
                 End If
             Next
